@@ -56,6 +56,7 @@ Partial Class Form2
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(330, 20)
         Me.Label3.TabIndex = 0
+        Me.Label3.UseMnemonic = False
         '
         'downloading
         '

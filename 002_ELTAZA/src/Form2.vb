@@ -46,7 +46,7 @@ Public Class Form2
             Close()
             Exit Sub
         End If
-        TextBox2.Text = Environ("tmp") & "\handydownloader10\" & LCase(Label2.Text) & ".mp4"
+        TextBox2.Text = IO.Path.Combine(Environ("tmp"), "handydownloader10", LCase(Label2.Text) & ".mp4")
         downloading.Text = "Downloading..."
         client.DownloadFileAsync(New Uri(url.Text), TextBox2.Text)
     End Sub
@@ -80,6 +80,7 @@ Public Class Form2
     End Sub
 
     Private Sub client_DownloadProgressChanged(ByVal sender As Object, ByVal e As DownloadProgressChangedEventArgs) Handles client.DownloadProgressChanged
+        If TextBox2.Text = "" Then Exit Sub
         gelen.Text = e.BytesReceived
         toplam.Text = e.TotalBytesToReceive
         ProgressBar1.Value = e.ProgressPercentage

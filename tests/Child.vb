@@ -1,0 +1,4 @@
+Public Module Child
+    Public Sub Main(ByVal args As String())
+    End Sub
+End Module
