@@ -1,4 +1,5 @@
 Imports System.Net
+Imports System.Linq
 Imports System.Reflection
 Imports System.Runtime.ExceptionServices
 Imports System.Threading
@@ -17,39 +18,46 @@ Public Module Ui
         Public Act As Action(Of Form)
     End Class
 
-    Private ReadOnly work As New Concurrent.BlockingCollection(Of Action)
+    Private work As Concurrent.BlockingCollection(Of Action)
     Private worker As Thread
     Private ReadOnly steps As New List(Of [Step])
     Private ReadOnly seen As New List(Of Form)
     Public ReadOnly Messages As New List(Of String)
+    Public Echo As Boolean
     Private WithEvents answerer As System.Windows.Forms.Timer
+    Private stepFailure As ExceptionDispatchInfo
 
     Public Sub Run(ByVal body As Action)
-        SyncLock work
-            If worker Is Nothing Then
-                worker = New Thread(AddressOf Serve) With {.IsBackground = True}
-                worker.SetApartmentState(ApartmentState.STA)
-                worker.Start()
-            End If
-        End SyncLock
+        If worker Is Nothing Then
+            work = New Concurrent.BlockingCollection(Of Action)
+            worker = New Thread(AddressOf Serve) With {.IsBackground = True}
+            worker.SetApartmentState(ApartmentState.STA)
+            worker.Start()
+        End If
+        If work Is Nothing Then Throw New TimeoutException("An earlier test's window is stuck.")
         Dim failure As ExceptionDispatchInfo = Nothing
-        Using finished As New ManualResetEventSlim
-            work.Add(Sub()
-                         Try
-                             Messages.Clear()
-                             body()
-                         Catch ex As Exception
-                             failure = ExceptionDispatchInfo.Capture(ex)
-                         Finally
-                             steps.Clear()
-                             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                 f.Dispose()
-                             Next
-                             finished.Set()
-                         End Try
-                     End Sub)
-            finished.Wait()
-        End Using
+        Dim finished As New ManualResetEventSlim
+        work.Add(Sub()
+                     Try
+                         Messages.Clear()
+                         stepFailure = Nothing
+                         body()
+                         If stepFailure IsNot Nothing Then stepFailure.Throw()
+                     Catch ex As Exception
+                         failure = ExceptionDispatchInfo.Capture(ex)
+                     Finally
+                         steps.Clear()
+                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                             f.Dispose()
+                         Next
+                         finished.Set()
+                     End Try
+                 End Sub)
+        If Not finished.Wait(TimeSpan.FromMinutes(3)) Then
+            ' The thread that holds the forms is stuck, so the tests after this one fail at once.
+            work = Nothing
+            Throw New TimeoutException("The test's window did not finish within 3 minutes.")
+        End If
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
@@ -67,11 +75,21 @@ Public Module Ui
             If Not seen.Contains(f) Then
                 seen.Add(f)
                 If MessageOf(f) IsNot Nothing Then Messages.Add(MessageOf(f))
+                If Echo AndAlso MessageOf(f) IsNot Nothing Then Console.WriteLine(MessageOf(f))
             End If
             If steps.Count > 0 AndAlso steps(0).Matches(f) Then
                 Dim [step] As [Step] = steps(0)
                 steps.RemoveAt(0)
-                [step].Act(f)
+                ' Posted, not run here: a step may open a modal dialog, and under Mono this timer
+                ' does not tick again until its Tick handler returns.
+                SynchronizationContext.Current.Post(Sub()
+                                                        Try
+                                                            [step].Act(f)
+                                                        Catch ex As Exception
+                                                            If stepFailure Is Nothing Then stepFailure = ExceptionDispatchInfo.Capture(ex)
+                                                            f.Close()
+                                                        End Try
+                                                    End Sub, Nothing)
                 Exit For
             End If
         Next
@@ -183,6 +201,18 @@ Public Module Ui
         Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
         probe.Stop()
         Return "http://127.0.0.1:" & port
+    End Function
+
+End Module
+
+Public Module Media
+
+    ''' <summary>The container format that ffprobe reads in a file.</summary>
+    Public Function Probe(ByVal file As String) As String
+        Dim ffprobe As Process = Process.Start(New ProcessStartInfo("ffprobe", "-v error -show_entries format=format_name -of csv=p=0 """ & file & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim format As String = ffprobe.StandardOutput.ReadToEnd().Trim()
+        ffprobe.WaitForExit()
+        Return format
     End Function
 
 End Module

@@ -3,8 +3,15 @@ Partial Class Form2
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
+    'Under Mono, a dialog that is disposed while its modal loop runs below another dialog (Form4's
+    'Cancel) never leaves that loop, and it ignores Close while that dialog is up. So while Form2 is
+    'shown modally, Dispose only hides it; Form1's Dispose before the next download frees it.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso Modal Then
+            Hide()
+            Exit Sub
+        End If
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()

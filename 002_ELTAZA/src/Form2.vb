@@ -38,7 +38,7 @@ Public Class Form2
         Dim regular As Integer = ListBox2.Items.IndexOf("18")
         If ListBox2.Items.Contains("22") Or ListBox2.Items.Contains("37") Or ListBox2.Items.Contains("38") Then
             chooseversion(regular)
-            If IsDisposed Then Exit Sub
+            If url.Text = "" Then Exit Sub
         ElseIf regular >= 0 Then
             url.Text = ListBox1.Items(regular)
         Else
@@ -102,7 +102,7 @@ Public Class Form2
         TextBox3.Text = Replace(TextBox2.Text, ".mp4", "." & Label4.Text)
         ProgressBar1.Value = 0
         downloading.Text = "Converting to " & Label4.Text & "..."
-        Process.Start(IO.Path.Combine(Application.StartupPath, "conv2.exe"), TextBox2.Text & "@@@@" & Label4.Text)
+        Process.Start(IO.Path.Combine(IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location), "conv2.exe"), TextBox2.Text & "@@@@" & Label4.Text)
         Timer1.Enabled = True
     End Sub
 
