@@ -34,9 +34,10 @@ Public Class TrialTests
                 Dim main As Form1 = StartForm1()
                 main.ToolStripMenuItem1.PerformClick()
                 Assert.Equal("Enter your unlock-key to unlock", main.ToolStripTextBox1.Text)
-                main.ToolStripTextBox1.Text = "ALRR"
+                main.ToolStripTextBox1.Text = "alrr"
                 Answer("OK")
-                Raise(main.ToolStripTextBox1.TextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                ' Enter in the box, as the open menu hands it on under Mono.
+                GetType(ToolStripItem).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.ToolStripTextBox1, {Keys.Enter})
                 Assert.Equal(Wrong, Messages.Last())
                 Assert.Equal("", main.ToolStripTextBox1.Text)
                 Assert.Equal("", Profile())
@@ -70,13 +71,13 @@ Public Class TrialTests
                 Assert.Contains("Registered to:" & vbCrLf & "Free trial edition", Messages.Last())
                 Dim id As Integer = Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()(0).GetPhysicalAddress().GetAddressBytes().Sum(Function(b) CInt(b))
                 main.Activate()
-                Process.Start("xdotool", "keydown Control_L").WaitForExit()
+                Press("keydown Control_L")
                 Try
                     Assert.True(WaitFor(Function() Control.ModifierKeys = Keys.Control, 5))
                     Answer("OK")
                     main.AboutEquinoxVideoDownloaderToolStripMenuItem.PerformClick()
                 Finally
-                    Process.Start("xdotool", "keyup Control_L").WaitForExit()
+                    Press("keyup Control_L")
                 End Try
                 Assert.Equal("Your ID number is " & id & ".", Messages.Last())
             End Sub)

@@ -152,6 +152,11 @@ Public Module Ui
         Find(Of Button)(f, Function(b) Replace(b.Text, "&", "") = caption).PerformClick()
     End Sub
 
+    ''' <summary>Real key presses in the X display, through xdotool.</summary>
+    Public Sub Press(ByVal keys As String)
+        Process.Start("xdotool", keys).WaitForExit()
+    End Sub
+
     ''' <summary>Calls a control's protected On... method, as its window does on a mouse or key event.</summary>
     Public Sub Raise(ByVal target As Object, ByVal onEvent As String, ByVal e As EventArgs)
         target.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})

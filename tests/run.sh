@@ -14,7 +14,9 @@ port=$(python3 -c 'import socket; s = socket.socket(); s.bind(("127.0.0.1", 0));
 mono stubs/VideoSite/bin/Debug/net48/VideoSite.exe $port &
 site=$!
 trap 'kill $site; rm -rf $work' EXIT
-until (echo > /dev/tcp/127.0.0.1/$port) 2>/dev/null; do sleep 0.2; done
+until (exec 3<>/dev/tcp/127.0.0.1/$port && printf 'GET / HTTP/1.0\r\n\r\n' >&3 && cat <&3 >/dev/null) 2>/dev/null; do sleep 0.2; done
 
 export HOME=$work/home tmp=$work/tmp MONO_IOMAP=all PATH=$PWD/stubs:$PATH LANG=C.UTF-8 http_proxy=http://127.0.0.1:$port
-xvfb-run -a -s "-screen 0 1024x768x24" mono "$runner" tests/bin/Debug/net48/ELTAZA.Tests.exe -noshadow "$@"
+xvfb-run -a -s "-screen 0 1024x768x24" mono "$runner" tests/bin/Debug/net48/ELTAZA.Tests.exe -noshadow -xml $work/results.xml "$@"
+# A test that ends the process (the program's End) leaves no results: that run fails.
+python3 -c 'import sys, xml.etree.ElementTree as t; a = t.parse(sys.argv[1]).find("assembly"); print(a.get("passed"), "passed,", a.get("failed"), "failed")' $work/results.xml

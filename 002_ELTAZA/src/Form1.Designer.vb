@@ -28,7 +28,7 @@ Partial Class Form1
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripTextBox1 = New System.Windows.Forms.ToolStripTextBox()
+        Me.ToolStripTextBox1 = New MonoToolStripTextBox()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.AboutEquinoxVideoDownloaderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -116,7 +116,7 @@ Partial Class Form1
         'AboutEquinoxVideoDownloaderToolStripMenuItem
         '
         Me.AboutEquinoxVideoDownloaderToolStripMenuItem.Name = "AboutEquinoxVideoDownloaderToolStripMenuItem"
-        Me.AboutEquinoxVideoDownloaderToolStripMenuItem.Text = "&About"
+        Me.AboutEquinoxVideoDownloaderToolStripMenuItem.Text = "About"
         '
         'Label1
         '
