@@ -117,12 +117,13 @@ Public Class Form2
             done()
             Exit Sub
         End If
+        Dim prefix As String = IO.Path.GetFileName(name) & "_"
         Dim newest As String = ""
-        For Each dat As String In IO.Directory.GetFiles(IO.Path.GetDirectoryName(TextBox2.Text), IO.Path.GetFileName(name) & "_*.dat")
+        For Each dat As String In IO.Directory.GetFiles(IO.Path.GetDirectoryName(TextBox2.Text), prefix & "*.dat")
             If newest = "" OrElse IO.File.GetLastWriteTime(dat) > IO.File.GetLastWriteTime(newest) Then newest = dat
         Next
         If newest = "" Or Val(timee.Text) <= 0 Then Exit Sub
-        Dim reached As Object = Split(Split(Replace(IO.Path.GetFileNameWithoutExtension(newest), IO.Path.GetFileName(name) & "_", ""), ".")(0), ":")
+        Dim reached As Object = Split(Replace(IO.Path.GetFileNameWithoutExtension(newest), prefix, ""), ":")
         If UBound(reached) <> 2 Then Exit Sub
         ProgressBar1.Value = Math.Min(100, (Val(reached(0)) * 3600 + Val(reached(1)) * 60 + Val(reached(2))) * 100 / Val(timee.Text))
         downloading.Text = "Converting to " & Label4.Text & "... " & ProgressBar1.Value & "%"
