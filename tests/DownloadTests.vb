@@ -44,6 +44,15 @@ Public Class DownloadTests
                 DoubleClick(main, 0, 100)
                 Assert.True(AllAnswered())
                 Assert.False(Application.OpenForms.Cast(Of Form).Any(Function(f) f.Visible AndAlso (TypeOf f Is Form2 Or TypeOf f Is Form4)))
+                Assert.True(main.Enabled)
+                ' The choice's close box, then Cancel again: each time the next double-click opens a new dialog.
+                Expect(Function(f) TypeOf f Is Form4, Sub(f) f.Close())
+                DoubleClick(main, 0, 100)
+                Assert.True(main.Enabled)
+                Expect(Function(f) TypeOf f Is Form4, Sub(f) CType(f, Form4).CommandLinkButton2.PerformClick())
+                DoubleClick(main, 0, 100)
+                Assert.True(AllAnswered())
+                Assert.True(main.Enabled)
             End Sub)
     End Sub
 

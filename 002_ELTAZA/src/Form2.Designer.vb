@@ -5,11 +5,12 @@ Partial Class Form2
     'Form overrides dispose to clean up the component list.
     'Under Mono, a dialog that is disposed while its modal loop runs below another dialog (Form4's
     'Cancel) never leaves that loop, and it ignores Close while that dialog is up. So while Form2 is
-    'shown modally, Dispose only hides it; Form1's Dispose before the next download frees it.
+    'shown modally, Dispose only sets DialogResult to Cancel, which ends the loop once Form4 has
+    'closed and gives Form1 back; Form1's Dispose before the next download frees it.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso Modal Then
-            Hide()
+            DialogResult = DialogResult.Cancel
             Exit Sub
         End If
         Try
