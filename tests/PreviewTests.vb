@@ -50,6 +50,12 @@ Public Class PreviewTests
                 DoubleClick(main, 0, 10)
                 Assert.Equal("This media is not previewable. Please try a different media.", Messages.Last())
                 Assert.False(Application.OpenForms.OfType(Of Form5).Any())
+                ' A video no longer available: the site's reply has no streams at all.
+                Search(main, "street concert")
+                Answer("OK")
+                DoubleClick(main, 0, 10)
+                Assert.Equal("This media is not previewable. Please try a different media.", Messages.Last())
+                Assert.False(Application.OpenForms.OfType(Of Form5).Any())
             End Sub)
     End Sub
 

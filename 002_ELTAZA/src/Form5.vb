@@ -35,18 +35,19 @@ Public Class Form5
         TextBox1.Text = HttpUtility.UrlDecode(TextBox1.Text)
         TextBox1.Text = HttpUtility.UrlDecode(TextBox1.Text)
         ' Each piece after splitting on ",url=" is one stream entry. ListBox1 gets its URL and
-        ' ListBox2 its itag, so the two lists stay index-aligned.
+        ' ListBox2 its itag, so the two lists stay index-aligned. A piece without an itag (a reply
+        ' with no streams, such as one for a video no longer available) gets an empty itag.
         Dim fileurl As Object = Split(TextBox1.Text, ",url=")
         For i = 0 To UBound(fileurl)
             ' Only the first entry still carries the "url_encoded_fmt_stream_map=url=" prefix, so
             ' its URL is taken from after that marker.
             If InStr(Split(fileurl(i), "&type=")(0), "url_encoded_fmt_stream_map=url=") > 0 Then
                 ListBox1.Items.Add(Split(Split(fileurl(i), "&type=")(0), "url_encoded_fmt_stream_map=url=")(1))
-                ListBox2.Items.Add(Split(Split(Split(fileurl(i), "&itag=")(1), ";")(0), "&")(0))
+                ListBox2.Items.Add(Split(Split(Split(fileurl(i) & "&itag=", "&itag=")(1), ";")(0), "&")(0))
             End If
             If InStr(Split(fileurl(i), "&type=")(0), "url_encoded_fmt_stream_map=url=") <= 0 Then
                 ListBox1.Items.Add(Split(fileurl(i), "&type=")(0))
-                ListBox2.Items.Add(Split(Split(Split(fileurl(i), "&itag=")(1), ";")(0), "&")(0))
+                ListBox2.Items.Add(Split(Split(Split(fileurl(i) & "&itag=", "&itag=")(1), ";")(0), "&")(0))
             End If
         Next i
         ' "00" means not found. A real index becomes "0", "1" and so on, never "00". If an itag

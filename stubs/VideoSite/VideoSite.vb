@@ -103,8 +103,9 @@ Module VideoSite
     End Function
 
     ' One entry per stream, "url=<address>&type=<mime>&itag=<n>", joined by commas and URL-encoded
-    ' twice.
+    ' twice. A video with no streams in the catalogue is no longer available: the reply says so.
     Private Function Info(ByVal v As Video) As String
+        If v.Itags(0) = "" Then Return "status=fail&reason=This+video+is+unavailable."
         Dim streams = v.Itags.Select(Function(itag) "url=http://www.youtube.com/videoplayback/" & v.Id & "/" & itag & ".mp4&type=video/mp4&itag=" & itag)
         Return "status=ok&url_encoded_fmt_stream_map=" & HttpUtility.UrlEncode(HttpUtility.UrlEncode(String.Join(",", streams)))
     End Function
