@@ -13,4 +13,21 @@ Public Class ConverterTests
         Assert.NotEmpty(IO.Directory.GetFiles(folder, "clip_*.dat"))
     End Sub
 
+    <Fact>
+    Public Sub Conv2KeepsItsInputAndEndsWhenTheEncoderFails()
+        Dim folder As String = IO.Path.Combine(Environ("tmp"), "conv2fail")
+        IO.Directory.CreateDirectory(folder)
+        Dim conv2 As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Form2).Assembly.Location), "conv2.exe")
+        ' A damaged file: the encoder stops without its summary, and no .txt says it is done.
+        Dim broken As String = IO.Path.Combine(folder, "broken.mp4")
+        IO.File.WriteAllBytes(broken, New Byte(4095) {})
+        Assert.True(Process.Start(conv2, broken & "@@@@MP3").WaitForExit(60000))
+        Assert.False(IO.File.Exists(IO.Path.Combine(folder, "broken.txt")))
+        ' An extension in capitals: the output and the log go beside the input, not over it.
+        Dim upper As String = IO.Path.Combine(folder, "clip.MP4")
+        IO.File.WriteAllText(upper, "the source")
+        Assert.True(Process.Start(conv2, upper & "@@@@MP3").WaitForExit(60000))
+        Assert.Equal("the source", IO.File.ReadAllText(upper))
+    End Sub
+
 End Class

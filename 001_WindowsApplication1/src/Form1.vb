@@ -7,6 +7,7 @@ Public Class Form1
     Dim yenicmd As String = ""
     Dim cdler As String = ""
     Dim cevirme As String = ""
+    Dim batchId As Integer = 0
 
     Private Sub Form1_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.Hide()
@@ -23,6 +24,9 @@ Public Class Form1
         ' because On Error Resume Next is only set further down.
         ext1 = Split(Command(), "@@@@")(1)
         cmd = Split(Command(), "@@@@")(0)
+        ' The extension is spelled in lower case, so that the replaces below find ".MP4" too and
+        ' no output or log is named as the input.
+        cmd = Replace(cmd, ".mp4", ".mp4", , , CompareMethod.Text)
         Dim maksbit As String = "1200k"
         On Error Resume Next
 
@@ -54,7 +58,7 @@ Public Class Form1
         FileClose(ff)
 
         Timer2.Enabled = True
-        Shell("""" & Replace(Replace(yenicmd, ".mp4", ".bat"), """", "") & """", 0, False)
+        batchId = Shell("""" & Replace(Replace(yenicmd, ".mp4", ".bat"), """", "") & """", 0, False)
     End Sub
 
     Private Function QuoteBatchArg(ByVal value As String) As String
@@ -68,6 +72,10 @@ Public Class Form1
         Dim yer As String
         Dim ff1 As Integer = 0
         On Error Resume Next
+        ' Looked at before the log is read, so that the log of an ended batch is read whole. A
+        ' batch that is no longer there gives an error here and counts as ended.
+        Dim ended As Boolean = True
+        ended = Process.GetProcessById(batchId).HasExited
         yer = Replace(cmd, ".mp4", ".progress")
         ff1 = FreeFile()
         FileOpen(ff1, yer, OpenMode.Input, OpenAccess.Read)
@@ -95,6 +103,8 @@ Public Class Form1
             FileClose(ffg)
             Timer1.Enabled = True
         End If
+        ' The encoder ended without its summary, so it failed: end as well, with no .txt.
+        If ended Then Timer1.Enabled = True
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
