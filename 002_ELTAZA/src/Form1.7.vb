@@ -149,7 +149,8 @@ Partial Public Class Form1
         MP4ToolStripMenuItem.Checked = False
         SWFToolStripMenuItem.Checked = False
         FLVToolStripMenuItem.Checked = False
-        MPGToolStripMenuItem.Checked = True
+        MPGToolStripMenuItem.Checked = False
+        WMVToolStripMenuItem.Checked = True
         SaveSetting("Handy Downloader", "Handy Downloader", "Format", "WMV")
 
         WAVToolStripMenuItem.BackgroundImage = My.Resources.white
@@ -174,7 +175,8 @@ Partial Public Class Form1
         MP4ToolStripMenuItem.Checked = False
         SWFToolStripMenuItem.Checked = False
         FLVToolStripMenuItem.Checked = False
-        MPGToolStripMenuItem.Checked = True
+        MPGToolStripMenuItem.Checked = False
+        WMAToolStripMenuItem.Checked = True
         SaveSetting("Handy Downloader", "Handy Downloader", "Format", "WMA")
 
         WAVToolStripMenuItem.BackgroundImage = My.Resources.white
@@ -200,7 +202,8 @@ Partial Public Class Form1
         MP4ToolStripMenuItem.Checked = False
         SWFToolStripMenuItem.Checked = False
         FLVToolStripMenuItem.Checked = False
-        MPGToolStripMenuItem.Checked = True
+        MPGToolStripMenuItem.Checked = False
+        MOVToolStripMenuItem.Checked = True
         SaveSetting("Handy Downloader", "Handy Downloader", "Format", "MOV")
 
         WAVToolStripMenuItem.BackgroundImage = My.Resources.white
@@ -225,7 +228,8 @@ Partial Public Class Form1
         MP4ToolStripMenuItem.Checked = False
         SWFToolStripMenuItem.Checked = False
         FLVToolStripMenuItem.Checked = False
-        MPGToolStripMenuItem.Checked = True
+        MPGToolStripMenuItem.Checked = False
+        MPGToolStripMenuItem1.Checked = True
         SaveSetting("Handy Downloader", "Handy Downloader", "Format", "MPG")
 
         WAVToolStripMenuItem.BackgroundImage = My.Resources.white

@@ -69,16 +69,16 @@ Partial Public Class Form1
     End Sub
     Public Function LOWORD(ByVal dw As Integer) As Short
         If dw And &H8000 Then
-            LOWORD = CType(&H8000 Or (dw And &H7FFF), Short)
+            LOWORD = CType(&H8000S Or (dw And &H7FFF), Short)
         Else
             LOWORD = CType(dw And &HFFFF, Short)
         End If
     End Function
     Public Function HIWORD(ByVal dw As Integer) As Short
         If dw And &H80000000 Then
-            HIWORD = (dw \ 65535) - 1
+            HIWORD = (dw \ 65536) - 1
         Else
-            HIWORD = dw \ 65535
+            HIWORD = dw \ 65536
         End If
     End Function
     Public Function MAKELONG(ByVal wLow As Integer, ByVal wHigh As Integer) As Integer
