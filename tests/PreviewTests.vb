@@ -45,17 +45,14 @@ Public Class PreviewTests
     Public Sub AVideoWithoutAStandardStreamIsNotPreviewable()
         Run(Sub()
                 Dim main As Form1 = StartForm1()
-                Search(main, "drum solo")
-                Answer("OK")
-                DoubleClick(main, 0, 10)
-                Assert.Equal("This media is not previewable. Please try a different media.", Messages.Last())
-                Assert.False(Application.OpenForms.OfType(Of Form5).Any())
-                ' A video no longer available: the site's reply has no streams at all.
-                Search(main, "street concert")
-                Answer("OK")
-                DoubleClick(main, 0, 10)
-                Assert.Equal("This media is not previewable. Please try a different media.", Messages.Last())
-                Assert.False(Application.OpenForms.OfType(Of Form5).Any())
+                ' HD streams only; then a video no longer available, whose reply has no streams at all.
+                For Each words As String In {"drum solo", "street concert"}
+                    Search(main, words)
+                    Answer("OK")
+                    DoubleClick(main, 0, 10)
+                    Assert.Equal("This media is not previewable. Please try a different media.", Messages.Last())
+                    Assert.False(Application.OpenForms.OfType(Of Form5).Any())
+                Next
             End Sub)
     End Sub
 
