@@ -38,7 +38,7 @@ Partial Class Form1
         Me.LinkLabel1 = New System.Windows.Forms.LinkLabel()
         Me.ListView1 = New ffListView()
         Me.ColumnHeader2 = New System.Windows.Forms.ColumnHeader()
-        Me.ımageList1 = New System.Windows.Forms.ImageList(Me.components)
+        Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Button2 = New System.Windows.Forms.Button()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
@@ -177,7 +177,7 @@ Partial Class Form1
         Me.ListView1.MultiSelect = False
         Me.ListView1.Name = "ListView1"
         Me.ListView1.Size = New System.Drawing.Size(600, 300)
-        Me.ListView1.SmallImageList = Me.ımageList1
+        Me.ListView1.SmallImageList = Me.ImageList1
         Me.ListView1.TabIndex = 6
         Me.ListView1.UseCompatibleStateImageBehavior = False
         Me.ListView1.View = System.Windows.Forms.View.Details
@@ -186,11 +186,11 @@ Partial Class Form1
         '
         Me.ColumnHeader2.Width = 600
         '
-        'ımageList1
+        'ImageList1
         '
-        Me.ımageList1.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
-        Me.ımageList1.ImageSize = New System.Drawing.Size(16, 16)
-        Me.ımageList1.Images.Add(New System.Drawing.Bitmap(16, 16))
+        Me.ImageList1.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
+        Me.ImageList1.ImageSize = New System.Drawing.Size(16, 16)
+        Me.ImageList1.Images.Add(New System.Drawing.Bitmap(16, 16))
         '
         'Label2
         '

@@ -52,7 +52,7 @@ Partial Public Class Form1
     Friend WithEvents STARTINDEX As System.Windows.Forms.Label
     Friend WithEvents ARANAN As System.Windows.Forms.Label
     Friend WithEvents ListView1 As ffListView
-    Friend WithEvents ımageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
     Friend WithEvents location1 As System.Windows.Forms.Label
     Friend WithEvents WebBrowser1 As System.Windows.Forms.WebBrowser
 
