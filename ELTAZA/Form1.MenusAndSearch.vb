@@ -198,23 +198,23 @@ Partial Public Class Form1
         On Error Resume Next
 
 
-        Dim m As Long
-        Dim durationm As Long
-        Dim titlee As String = ""
-        Dim idd As String = ""
+        Dim minutes As Long
+        Dim seconds As Long
+        Dim rawTitle As String = ""
+        Dim videoId As String = ""
         Dim duration As String = ""
-        m = 0
+        minutes = 0
 
-        Dim h0 As String = ""
+        Dim minutesText As String = ""
 
-        Dim m0 As String = ""
+        Dim secondsText As String = ""
 
 
-        Dim texte As String = ""
+        Dim errorText As String = ""
 
-        texte = e.Error.Message.ToString
+        errorText = e.Error.Message.ToString
 
-        If Not texte = "" Then
+        If Not errorText = "" Then
             ToolStripStatusLabel1.Text = "An error occured. Please check your internet connection and try again."
 
 
@@ -234,80 +234,75 @@ Partial Public Class Form1
 
         ToolStripProgressBar1.Value = 50
 
-        Dim m3 As Long = 0
 
-        Dim k00 As String = ""
-        Dim dem As Object
-
-
-        Dim deneme As String = ""
-        Dim deneme2 As String = ""
-        deneme = ""
-        k00 = ""
-        deneme2 = ""
-        Dim ss As Integer
+        Dim title As String = ""
+        Dim entries As Object
 
 
-        dem = Split(TextBox2.Text, "<entry>")
-
-        For kk3 = 1 To UBound(dem)
-
-            If InStr(dem(kk3), "duration='") > 0 Then
-
-                If InStr(dem(kk3), "<title type='text'>") > 0 Then
+        Dim lengthText As String = ""
+        lengthText = ""
+        title = ""
+        Dim j As Integer
 
 
-                    If InStr(dem(kk3), "<id>") > 0 Then
+        entries = Split(TextBox2.Text, "<entry>")
 
-                        idd = Split(Split(dem(kk3), "<id>")(1), "</id>")(0)
+        For i = 1 To UBound(entries)
 
-                        titlee = Split(Split(dem(kk3), "<title type='text'>")(1), "</title>")(0)
+            If InStr(entries(i), "duration='") > 0 Then
 
-                        duration = Split(Split(Split(dem(kk3), "duration")(1), "='")(1), "'")(0)
-
-                        idd = Split(Split(idd, "/videos/")(1), "'")(0)
-
-                        durationm = CDbl(duration) Mod 60 ' saniye geri kalan
-                        m3 = durationm
-
-                        m = CDbl(duration) - durationm
-
-                        m = m / 60
+                If InStr(entries(i), "<title type='text'>") > 0 Then
 
 
-                        h0 = ""
-                        m0 = ""
+                    If InStr(entries(i), "<id>") > 0 Then
 
-                        h0 = CStr(m)
-                        m0 = CStr(m3)
+                        videoId = Split(Split(entries(i), "<id>")(1), "</id>")(0)
 
-                        If Len(h0) = 1 Then h0 = "0" & h0
+                        rawTitle = Split(Split(entries(i), "<title type='text'>")(1), "</title>")(0)
 
-                        If Len(m0) = 1 Then m0 = "0" & m0
+                        duration = Split(Split(Split(entries(i), "duration")(1), "='")(1), "'")(0)
 
-                        deneme = h0 + ":" + m0
+                        videoId = Split(Split(videoId, "/videos/")(1), "'")(0)
 
-                        k00 = Replace(titlee, "&amp;", "&")
+                        seconds = CDbl(duration) Mod 60 ' saniye geri kalan
 
-                        deneme2 = deneme2 + deneme + " - " + HttpUtility.UrlDecode(k00)
+                        minutes = CDbl(duration) - seconds
+
+                        minutes = minutes / 60
 
 
-                        For ss = 0 To ListBox3.Items.Count - 1
-                            If idd = Split(ListBox3.Items(ss), ":::")(1) Then
-                                GoTo atla9
+                        minutesText = ""
+                        secondsText = ""
+
+                        minutesText = CStr(minutes)
+                        secondsText = CStr(seconds)
+
+                        If Len(minutesText) = 1 Then minutesText = "0" & minutesText
+
+                        If Len(secondsText) = 1 Then secondsText = "0" & secondsText
+
+                        lengthText = minutesText + ":" + secondsText
+
+                        title = Replace(rawTitle, "&amp;", "&")
+
+
+
+                        For j = 0 To ListBox3.Items.Count - 1
+                            If videoId = Split(ListBox3.Items(j), ":::")(1) Then
+                                GoTo skipEntry
                             End If
                         Next
 
 
-                        Dim lst0 As ListViewItem
-                        ListBox3.Items.Add(duration + ":::" + idd + ":::" + k00)
+                        Dim row As ListViewItem
+                        ListBox3.Items.Add(duration + ":::" + videoId + ":::" + title)
 
-                        lst0 = ListView1.Items.Add("", " " + deneme + " - " + k00, 0)
+                        row = ListView1.Items.Add("", " " + lengthText + " - " + title, 0)
 
 
-                        lst0.SubItems.Add(deneme + " - " + k00)
+                        row.SubItems.Add(lengthText + " - " + title)
                     End If
-atla9:
+skipEntry:
                 End If
             End If
         Next
@@ -328,10 +323,10 @@ atla9:
 
             STARTINDEX.Text = Split(Split(Split(e.Result, "<link rel='next'")(1), "start-index=")(1), "&")(0)
 
-            Dim lst0 As ListViewItem
+            Dim row As ListViewItem
 
-            lst0 = ListView1.Items.Add("Load more...")
-            lst0.ForeColor = Color.Blue
+            row = ListView1.Items.Add("Load more...")
+            row.ForeColor = Color.Blue
 
             ListBox3.Items.Add("Load more...")
         End If
@@ -377,23 +372,23 @@ atla9:
         On Error Resume Next
 
 
-        Dim m As Long
-        Dim durationm As Long
-        Dim titlee As String = ""
-        Dim idd As String = ""
+        Dim minutes As Long
+        Dim seconds As Long
+        Dim rawTitle As String = ""
+        Dim videoId As String = ""
         Dim duration As String = ""
-        m = 0
+        minutes = 0
 
-        Dim h0 As String = ""
+        Dim minutesText As String = ""
 
-        Dim m0 As String = ""
+        Dim secondsText As String = ""
 
 
-        Dim texte As String = ""
+        Dim errorText As String = ""
 
-        texte = e.Error.Message.ToString
+        errorText = e.Error.Message.ToString
 
-        If Not texte = "" Then
+        If Not errorText = "" Then
             Timer2.Enabled = False
 
             ToolStripProgressBar1.Value = 0
@@ -412,63 +407,58 @@ atla9:
 
         TextBox2.Text = e.Result
 
-        Dim m3 As Long = 0
 
-        Dim k00 As String = ""
-        Dim dem As Object
+        Dim title As String = ""
+        Dim entries As Object
 
-        Dim deneme As String = ""
-        Dim deneme2 As String = ""
-        deneme = ""
-        k00 = ""
-        deneme2 = ""
+        Dim lengthText As String = ""
+        lengthText = ""
+        title = ""
 
-        dem = Split(TextBox2.Text, "<entry>")
+        entries = Split(TextBox2.Text, "<entry>")
 
-        For kk3 = 1 To UBound(dem)
+        For i = 1 To UBound(entries)
 
-            If InStr(dem(kk3), "duration='") > 0 Then
+            If InStr(entries(i), "duration='") > 0 Then
 
-                If InStr(dem(kk3), "<title type='text'>") > 0 Then
+                If InStr(entries(i), "<title type='text'>") > 0 Then
 
 
-                    If InStr(dem(kk3), "<id>") > 0 Then
+                    If InStr(entries(i), "<id>") > 0 Then
 
-                        idd = Split(Split(dem(kk3), "<id>")(1), "</id>")(0)
+                        videoId = Split(Split(entries(i), "<id>")(1), "</id>")(0)
 
-                        titlee = Split(Split(dem(kk3), "<title type='text'>")(1), "</title>")(0)
+                        rawTitle = Split(Split(entries(i), "<title type='text'>")(1), "</title>")(0)
 
-                        duration = Split(Split(Split(dem(kk3), "duration")(1), "='")(1), "'")(0)
+                        duration = Split(Split(Split(entries(i), "duration")(1), "='")(1), "'")(0)
 
-                        idd = Split(Split(idd, "/videos/")(1), "'")(0)
+                        videoId = Split(Split(videoId, "/videos/")(1), "'")(0)
 
-                        durationm = CDbl(duration) Mod 60 ' saniye geri kalan
-                        m3 = durationm
+                        seconds = CDbl(duration) Mod 60 ' saniye geri kalan
 
-                        m = CDbl(duration) - durationm
+                        minutes = CDbl(duration) - seconds
 
-                        m = m / 60
+                        minutes = minutes / 60
 
 
-                        h0 = ""
-                        m0 = ""
+                        minutesText = ""
+                        secondsText = ""
 
-                        h0 = CStr(m)
-                        m0 = CStr(m3)
+                        minutesText = CStr(minutes)
+                        secondsText = CStr(seconds)
 
-                        If Len(h0) = 1 Then h0 = "0" & h0
+                        If Len(minutesText) = 1 Then minutesText = "0" & minutesText
 
-                        If Len(m0) = 1 Then m0 = "0" & m0
+                        If Len(secondsText) = 1 Then secondsText = "0" & secondsText
 
-                        deneme = h0 + ":" + m0
+                        lengthText = minutesText + ":" + secondsText
 
-                        k00 = Replace(titlee, "&amp;", "&")
+                        title = Replace(rawTitle, "&amp;", "&")
 
-                        deneme2 = deneme2 + deneme + " - " + HttpUtility.UrlDecode(k00)
 
-                        ListBox3.Items.Add(duration + ":::" + idd + ":::" + k00)
+                        ListBox3.Items.Add(duration + ":::" + videoId + ":::" + title)
 
-                        AddItemToListView(deneme, k00)
+                        AddItemToListView(lengthText, title)
 
 
                     End If
@@ -490,20 +480,20 @@ atla9:
     End Sub
 
     Private Sub loadmore()
-        Dim ssss As String = ""
-        ssss = "/feeds/api/videos?max-results=50&q=" + HttpUtility.UrlEncode(ARANAN.Text) + "&start-index=" + STARTINDEX.Text
+        Dim query As String = ""
+        query = "/feeds/api/videos?max-results=50&q=" + HttpUtility.UrlEncode(ARANAN.Text) + "&start-index=" + STARTINDEX.Text
 
         On Error Resume Next
 
-        Dim uyu As String
+        Dim address As String
 
-        uyu = "http://gdata.youtube.com" + ssss
+        address = "http://gdata.youtube.com" + query
 
         Dim client As New System.Net.WebClient
         AddHandler client.DownloadStringCompleted, AddressOf AlertStringDownloaded
         client.Encoding = System.Text.Encoding.UTF8
 
-        Dim uri As New System.Uri(uyu)
+        Dim uri As New System.Uri(address)
 
         client.DownloadStringAsync(uri)
 
@@ -538,19 +528,19 @@ atla9:
         ListBox3.Items.Clear()
         TextBox2.Text = ""
 
-        Dim ssss As String = ""
-        ssss = "/feeds/api/videos?max-results=50&q=" + HttpUtility.UrlEncode(ARANAN.Text)
+        Dim query As String = ""
+        query = "/feeds/api/videos?max-results=50&q=" + HttpUtility.UrlEncode(ARANAN.Text)
 
         On Error Resume Next
 
-        Dim uyu As String
+        Dim address As String
 
-        uyu = "http://gdata.youtube.com" + ssss
+        address = "http://gdata.youtube.com" + query
 
         Dim client As New System.Net.WebClient
         AddHandler client.DownloadStringCompleted, AddressOf AlertStringDownloaded
         client.Encoding = System.Text.Encoding.UTF8
-        Dim uri As New System.Uri(uyu)
+        Dim uri As New System.Uri(address)
 
         client.DownloadStringAsync(uri)
 
