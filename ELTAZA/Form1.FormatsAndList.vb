@@ -255,12 +255,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ListView1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
-        Dim yourText As String = ""
+        Dim entry As String = ""
 
         ' ListBox3 holds one raw entry per ListView1 row, in the same order, so the first selected
         ' row's index picks its entry. At least one row must be selected, or SelectedIndices(0)
         ' throws.
-        yourText = ListBox3.Items(CInt(ListView1.SelectedIndices(0).ToString))
+        entry = ListBox3.Items(ListView1.SelectedIndices(0))
         ' location1 is set on MouseUp. "1" means the click landed in the leftmost 20 pixels, which
         ' opens the details dialog instead of the download dialog.
         If location1.Text = "1" Then
@@ -269,45 +269,41 @@ Partial Public Class Form1
             Form5.Dispose()
             ' Entries have the form "field0:::field1:::field2". Field 0 is the duration in whole
             ' seconds, which is why it goes through Mod 60 below.
-            Form5.ToolStripStatusLabel3.Text = Split(yourText, ":::")(2)
-            Form5.id.Text = Split(yourText, ":::")(1)
-            Dim duruma As String = ""
-            Dim ss2 As Long
-            Dim ss As Long = 0
-            Dim mcss As Long = 0
-            Dim str As String = ""
-            Dim minstr As String = ""
-            Dim sstr As String = ""
-            duruma = Split(yourText, ":::")(0)
-            ' Example: "185" gives ss = 5 and ss2 = (185 - 5) / 60 = 3, shown as "03:05". Minutes
-            ' are not capped, so 3725 gives "62:05". A non-numeric field 0 throws on this implicit
-            ' conversion.
-            ss = duruma Mod 60
-            mcss = ss
-            ss2 = CLng(duruma - ss)
-            ' duruma - ss is always a multiple of 60, so this division is exact and converting
-            ' back to Long loses nothing.
-            ss2 /= 60
+            Form5.ToolStripStatusLabel3.Text = Split(entry, ":::")(2)
+            Form5.id.Text = Split(entry, ":::")(1)
+            Dim duration As String = ""
+            Dim minutes As Long
+            Dim seconds As Long = 0
+            Dim lengthText As String = ""
+            duration = Split(entry, ":::")(0)
+            ' Example: "185" gives seconds = 5 and minutes = (185 - 5) / 60 = 3, shown as "03:05".
+            ' Minutes are not capped, so 3725 gives "62:05". A non-numeric field 0 throws on this
+            ' implicit conversion.
+            seconds = duration Mod 60
+            minutes = duration - seconds
+            ' duration - seconds is always a multiple of 60, so this division is exact and
+            ' converting back to Long loses nothing.
+            minutes /= 60
 
-            Dim ssssss As String = ""
-            Dim mcsssss As String = ""
-            ssssss = CStr(ss2)
-            mcsssss = CStr(mcss)
+            Dim minutesText As String = ""
+            Dim secondsText As String = ""
+            minutesText = CStr(minutes)
+            secondsText = CStr(seconds)
             ' This pads single digits only. A value of three or more digits, such as 125 minutes,
             ' is kept as it is.
-            If Len(ssssss) = 1 Then
-                ssssss = "0" + ssssss
+            If Len(minutesText) = 1 Then
+                minutesText = "0" + minutesText
             End If
-            If Len(mcsssss) = 1 Then
-                mcsssss = "0" + mcsssss
+            If Len(secondsText) = 1 Then
+                secondsText = "0" + secondsText
             End If
-            str = ssssss + ":" + mcsssss
-            Form5.ToolStripStatusLabel1.Text = "Duration: " + str
+            lengthText = minutesText + ":" + secondsText
+            Form5.ToolStripStatusLabel1.Text = "Duration: " + lengthText
             Form5.ShowDialog()
             Exit Sub
         End If
         ' "Load more..." is a marker entry kept as the last item in both lists.
-        If yourText = "Load more..." Then
+        If entry = "Load more..." Then
             ' Stopped before more entries load, so a pending tick cannot hide the progress bar
             ' partway through.
             Timer2.Enabled = False
@@ -343,9 +339,9 @@ Partial Public Class Form1
         Form2.cikis.Text = ""
         Form2.downloading.Text = "Connecting to host..."
         ' These use the same field order as the details branch: 2, 1, then 0 for the duration.
-        Form2.Label3.Text = Split(yourText, ":::")(2)
-        Form2.Label2.Text = Split(yourText, ":::")(1)
-        Form2.timee.Text = Split(yourText, ":::")(0)
+        Form2.Label3.Text = Split(entry, ":::")(2)
+        Form2.Label2.Text = Split(entry, ":::")(1)
+        Form2.timee.Text = Split(entry, ":::")(0)
         Form2.TextBox3.Text = ""
         Form2.toplam.Text = ""
 
@@ -419,9 +415,8 @@ Partial Public Class Form1
     End Class
 
     Private Sub ListView1_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseUp
-        ' X is turned into a string and converted back to a number for the comparison. The effect
-        ' is a test for X < 20 pixels, the area that selects the details dialog on double-click.
-        If e.Location.X.ToString < 20 Then
+        ' The leftmost 20 pixels are the area that selects the details dialog on double-click.
+        If e.Location.X < 20 Then
             location1.Text = "1"
         Else
             location1.Text = "0"
