@@ -53,11 +53,11 @@ Partial Class Form1
         Me.MP4ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.WMVToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.MOVToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MPGToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MPGToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
         Me.FLVToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SWFToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MPGToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me._3GPToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ListBox1 = New System.Windows.Forms.ListBox()
         Me.ListBox2 = New System.Windows.Forms.ListBox()
         Me.ListBox3 = New System.Windows.Forms.ListBox()
@@ -240,7 +240,7 @@ Partial Class Form1
         '
         'ToolStripDropDownButton1
         '
-        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MP3ToolStripMenuItem, Me.WAVToolStripMenuItem, Me.WMAToolStripMenuItem, Me.ToolStripSeparator2, Me.MP4ToolStripMenuItem, Me.WMVToolStripMenuItem, Me.MOVToolStripMenuItem, Me.MPGToolStripMenuItem1, Me.ToolStripSeparator3, Me.FLVToolStripMenuItem, Me.SWFToolStripMenuItem, Me.MPGToolStripMenuItem})
+        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MP3ToolStripMenuItem, Me.WAVToolStripMenuItem, Me.WMAToolStripMenuItem, Me.ToolStripSeparator2, Me.MP4ToolStripMenuItem, Me.WMVToolStripMenuItem, Me.MOVToolStripMenuItem, Me.MPGToolStripMenuItem, Me.ToolStripSeparator3, Me.FLVToolStripMenuItem, Me.SWFToolStripMenuItem, Me._3GPToolStripMenuItem})
         Me.ToolStripDropDownButton1.Name = "ToolStripDropDownButton1"
         Me.ToolStripDropDownButton1.Text = "MP3"
         '
@@ -278,10 +278,10 @@ Partial Class Form1
         Me.MOVToolStripMenuItem.Name = "MOVToolStripMenuItem"
         Me.MOVToolStripMenuItem.Text = "MOV"
         '
-        'MPGToolStripMenuItem1
+        'MPGToolStripMenuItem
         '
-        Me.MPGToolStripMenuItem1.Name = "MPGToolStripMenuItem1"
-        Me.MPGToolStripMenuItem1.Text = "MPG"
+        Me.MPGToolStripMenuItem.Name = "MPGToolStripMenuItem"
+        Me.MPGToolStripMenuItem.Text = "MPG"
         '
         'ToolStripSeparator3
         '
@@ -297,10 +297,10 @@ Partial Class Form1
         Me.SWFToolStripMenuItem.Name = "SWFToolStripMenuItem"
         Me.SWFToolStripMenuItem.Text = "SWF"
         '
-        'MPGToolStripMenuItem
+        '_3GPToolStripMenuItem
         '
-        Me.MPGToolStripMenuItem.Name = "MPGToolStripMenuItem"
-        Me.MPGToolStripMenuItem.Text = "3GP"
+        Me._3GPToolStripMenuItem.Name = "_3GPToolStripMenuItem"
+        Me._3GPToolStripMenuItem.Text = "3GP"
         '
         'ListBox1
         '

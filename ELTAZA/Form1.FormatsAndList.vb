@@ -5,20 +5,20 @@ Imports System.Windows.Forms
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-     Private Sub pspToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+     Private Sub AVIToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
         ToolStripDropDownButton1.Text = "AVI"
 
         WAVToolStripMenuItem.Checked = False
         MP3ToolStripMenuItem.Checked = False
-        MPGToolStripMenuItem1.BackgroundImage = My.Resources.white
+        MPGToolStripMenuItem.BackgroundImage = My.Resources.white
         FLVToolStripMenuItem.Checked = False
-        MPGToolStripMenuItem.Checked = False
+        _3GPToolStripMenuItem.Checked = False
         MP4ToolStripMenuItem.Checked = False
 
         SWFToolStripMenuItem.Checked = False
         ' Saves "AVI" the same way the other format handlers save their values.
         SaveSetting("Handy Downloader", "Handy Downloader", "Format", "AVI")
-        MPGToolStripMenuItem.BackgroundImage = My.Resources.white
+        _3GPToolStripMenuItem.BackgroundImage = My.Resources.white
         WAVToolStripMenuItem.BackgroundImage = My.Resources.white
 
         WMAToolStripMenuItem.BackgroundImage = My.Resources.white
@@ -39,12 +39,12 @@ Partial Public Class Form1
         ToolStripDropDownButton1.Image = MP4ToolStripMenuItem.Image
 
         WAVToolStripMenuItem.Checked = False
-        MPGToolStripMenuItem1.BackgroundImage = My.Resources.white
+        MPGToolStripMenuItem.BackgroundImage = My.Resources.white
         MP3ToolStripMenuItem.Checked = False
         SWFToolStripMenuItem.Checked = False
         MP4ToolStripMenuItem.Checked = True
         FLVToolStripMenuItem.Checked = False
-        MPGToolStripMenuItem.Checked = False
+        _3GPToolStripMenuItem.Checked = False
         ' SaveSetting stores the value in the current user's registry under the VB program
         ' settings key. It stays there between runs.
         SaveSetting("Handy Downloader", "Handy Downloader", "Format", "MP4")
@@ -52,7 +52,7 @@ Partial Public Class Form1
         WMVToolStripMenuItem.BackgroundImage = My.Resources.white
         WAVToolStripMenuItem.BackgroundImage = My.Resources.white
         MP3ToolStripMenuItem.BackgroundImage = My.Resources.white
-        MPGToolStripMenuItem.BackgroundImage = My.Resources.white
+        _3GPToolStripMenuItem.BackgroundImage = My.Resources.white
         WMAToolStripMenuItem.BackgroundImage = My.Resources.white
         FLVToolStripMenuItem.BackgroundImage = My.Resources.white
 
@@ -67,19 +67,19 @@ Partial Public Class Form1
         MP3ToolStripMenuItem.Checked = False
         MP4ToolStripMenuItem.Checked = False
         SWFToolStripMenuItem.Checked = True
-        MPGToolStripMenuItem.Checked = False
+        _3GPToolStripMenuItem.Checked = False
         FLVToolStripMenuItem.Checked = False
-        MPGToolStripMenuItem1.BackgroundImage = My.Resources.white
+        MPGToolStripMenuItem.BackgroundImage = My.Resources.white
         SaveSetting("Handy Downloader", "Handy Downloader", "Format", "SWF")
         WMVToolStripMenuItem.BackgroundImage = My.Resources.white
         WAVToolStripMenuItem.BackgroundImage = My.Resources.white
         MP3ToolStripMenuItem.BackgroundImage = My.Resources.white
-        MPGToolStripMenuItem1.BackgroundImage = My.Resources.white
+        MPGToolStripMenuItem.BackgroundImage = My.Resources.white
         FLVToolStripMenuItem.BackgroundImage = My.Resources.white
         MP4ToolStripMenuItem.BackgroundImage = My.Resources.white
         MOVToolStripMenuItem.BackgroundImage = My.Resources.white
         WMAToolStripMenuItem.BackgroundImage = My.Resources.white
-        MPGToolStripMenuItem.BackgroundImage = My.Resources.white
+        _3GPToolStripMenuItem.BackgroundImage = My.Resources.white
         SWFToolStripMenuItem.BackgroundImage = My.Resources.green4
     End Sub
 
@@ -91,37 +91,36 @@ Partial Public Class Form1
         MP4ToolStripMenuItem.Checked = False
         SWFToolStripMenuItem.Checked = False
         FLVToolStripMenuItem.Checked = True
-        MPGToolStripMenuItem.Checked = False
+        _3GPToolStripMenuItem.Checked = False
         SaveSetting("Handy Downloader", "Handy Downloader", "Format", "FLV")
-        MPGToolStripMenuItem1.BackgroundImage = My.Resources.white
+        MPGToolStripMenuItem.BackgroundImage = My.Resources.white
         WAVToolStripMenuItem.BackgroundImage = My.Resources.white
         MP3ToolStripMenuItem.BackgroundImage = My.Resources.white
-        MPGToolStripMenuItem.BackgroundImage = My.Resources.white
+        _3GPToolStripMenuItem.BackgroundImage = My.Resources.white
         WMAToolStripMenuItem.BackgroundImage = My.Resources.white
         FLVToolStripMenuItem.BackgroundImage = My.Resources.green4
         MP4ToolStripMenuItem.BackgroundImage = My.Resources.white
-        MPGToolStripMenuItem1.BackgroundImage = My.Resources.white
+        MPGToolStripMenuItem.BackgroundImage = My.Resources.white
         SWFToolStripMenuItem.BackgroundImage = My.Resources.white
         WMVToolStripMenuItem.BackgroundImage = My.Resources.white
         MOVToolStripMenuItem.BackgroundImage = My.Resources.white
     End Sub
 
-    Private Sub MPGToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MPGToolStripMenuItem.Click
-        ' This handler shows and saves "3GP". The entry that saves "MPG" is MPGToolStripMenuItem1.
+    Private Sub _3GPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _3GPToolStripMenuItem.Click
         ToolStripDropDownButton1.Text = "3GP"
-        ToolStripDropDownButton1.Image = MPGToolStripMenuItem.Image
+        ToolStripDropDownButton1.Image = _3GPToolStripMenuItem.Image
         WAVToolStripMenuItem.Checked = False
         MP3ToolStripMenuItem.Checked = False
         MP4ToolStripMenuItem.Checked = False
         SWFToolStripMenuItem.Checked = False
-        MPGToolStripMenuItem1.BackgroundImage = My.Resources.white
+        MPGToolStripMenuItem.BackgroundImage = My.Resources.white
         FLVToolStripMenuItem.Checked = False
-        MPGToolStripMenuItem.Checked = True
+        _3GPToolStripMenuItem.Checked = True
         SaveSetting("Handy Downloader", "Handy Downloader", "Format", "3GP")
 
         WAVToolStripMenuItem.BackgroundImage = My.Resources.white
         MP3ToolStripMenuItem.BackgroundImage = My.Resources.white
-        MPGToolStripMenuItem.BackgroundImage = My.Resources.green4
+        _3GPToolStripMenuItem.BackgroundImage = My.Resources.green4
         FLVToolStripMenuItem.BackgroundImage = My.Resources.white
         MP4ToolStripMenuItem.BackgroundImage = My.Resources.white
         SWFToolStripMenuItem.BackgroundImage = My.Resources.white
@@ -149,17 +148,17 @@ Partial Public Class Form1
         MP4ToolStripMenuItem.Checked = False
         SWFToolStripMenuItem.Checked = False
         FLVToolStripMenuItem.Checked = False
-        MPGToolStripMenuItem.Checked = False
+        _3GPToolStripMenuItem.Checked = False
         WMVToolStripMenuItem.Checked = True
         SaveSetting("Handy Downloader", "Handy Downloader", "Format", "WMV")
 
         WAVToolStripMenuItem.BackgroundImage = My.Resources.white
         MP3ToolStripMenuItem.BackgroundImage = My.Resources.white
-        MPGToolStripMenuItem1.BackgroundImage = My.Resources.white
+        MPGToolStripMenuItem.BackgroundImage = My.Resources.white
         FLVToolStripMenuItem.BackgroundImage = My.Resources.white
         MP4ToolStripMenuItem.BackgroundImage = My.Resources.white
 
-        MPGToolStripMenuItem.BackgroundImage = My.Resources.white
+        _3GPToolStripMenuItem.BackgroundImage = My.Resources.white
         WMVToolStripMenuItem.BackgroundImage = My.Resources.green4
 
         SWFToolStripMenuItem.BackgroundImage = My.Resources.white
@@ -175,17 +174,17 @@ Partial Public Class Form1
         MP4ToolStripMenuItem.Checked = False
         SWFToolStripMenuItem.Checked = False
         FLVToolStripMenuItem.Checked = False
-        MPGToolStripMenuItem.Checked = False
+        _3GPToolStripMenuItem.Checked = False
         WMAToolStripMenuItem.Checked = True
         SaveSetting("Handy Downloader", "Handy Downloader", "Format", "WMA")
 
         WAVToolStripMenuItem.BackgroundImage = My.Resources.white
         MP3ToolStripMenuItem.BackgroundImage = My.Resources.white
-        MPGToolStripMenuItem1.BackgroundImage = My.Resources.white
+        MPGToolStripMenuItem.BackgroundImage = My.Resources.white
         FLVToolStripMenuItem.BackgroundImage = My.Resources.white
         MP4ToolStripMenuItem.BackgroundImage = My.Resources.white
 
-        MPGToolStripMenuItem.BackgroundImage = My.Resources.white
+        _3GPToolStripMenuItem.BackgroundImage = My.Resources.white
         WMVToolStripMenuItem.BackgroundImage = My.Resources.white
 
         SWFToolStripMenuItem.BackgroundImage = My.Resources.white
@@ -194,7 +193,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub MOVToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MOVToolStripMenuItem.Click
+    Private Sub MOVToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MOVToolStripMenuItem.Click
         ToolStripDropDownButton1.Text = "MOV"
         ToolStripDropDownButton1.Image = MOVToolStripMenuItem.Image
         WAVToolStripMenuItem.Checked = False
@@ -202,14 +201,14 @@ Partial Public Class Form1
         MP4ToolStripMenuItem.Checked = False
         SWFToolStripMenuItem.Checked = False
         FLVToolStripMenuItem.Checked = False
-        MPGToolStripMenuItem.Checked = False
+        _3GPToolStripMenuItem.Checked = False
         MOVToolStripMenuItem.Checked = True
         SaveSetting("Handy Downloader", "Handy Downloader", "Format", "MOV")
 
         WAVToolStripMenuItem.BackgroundImage = My.Resources.white
         MP3ToolStripMenuItem.BackgroundImage = My.Resources.white
-        MPGToolStripMenuItem1.BackgroundImage = My.Resources.white
         MPGToolStripMenuItem.BackgroundImage = My.Resources.white
+        _3GPToolStripMenuItem.BackgroundImage = My.Resources.white
         FLVToolStripMenuItem.BackgroundImage = My.Resources.white
         MP4ToolStripMenuItem.BackgroundImage = My.Resources.white
 
@@ -220,21 +219,21 @@ Partial Public Class Form1
         MOVToolStripMenuItem.BackgroundImage = My.Resources.green4
     End Sub
 
-    Private Sub MPGToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MPGToolStripMenuItem1.Click
+    Private Sub MPGToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MPGToolStripMenuItem.Click
         ToolStripDropDownButton1.Text = "MPG"
-        ToolStripDropDownButton1.Image = MPGToolStripMenuItem1.Image
+        ToolStripDropDownButton1.Image = MPGToolStripMenuItem.Image
         WAVToolStripMenuItem.Checked = False
         MP3ToolStripMenuItem.Checked = False
         MP4ToolStripMenuItem.Checked = False
         SWFToolStripMenuItem.Checked = False
         FLVToolStripMenuItem.Checked = False
-        MPGToolStripMenuItem.Checked = False
-        MPGToolStripMenuItem1.Checked = True
+        _3GPToolStripMenuItem.Checked = False
+        MPGToolStripMenuItem.Checked = True
         SaveSetting("Handy Downloader", "Handy Downloader", "Format", "MPG")
 
         WAVToolStripMenuItem.BackgroundImage = My.Resources.white
         MP3ToolStripMenuItem.BackgroundImage = My.Resources.white
-        MPGToolStripMenuItem.BackgroundImage = My.Resources.white
+        _3GPToolStripMenuItem.BackgroundImage = My.Resources.white
         FLVToolStripMenuItem.BackgroundImage = My.Resources.white
         MP4ToolStripMenuItem.BackgroundImage = My.Resources.white
 
@@ -243,7 +242,7 @@ Partial Public Class Form1
         SWFToolStripMenuItem.BackgroundImage = My.Resources.white
         WMAToolStripMenuItem.BackgroundImage = My.Resources.white
         MOVToolStripMenuItem.BackgroundImage = My.Resources.white
-        MPGToolStripMenuItem1.BackgroundImage = My.Resources.green4
+        MPGToolStripMenuItem.BackgroundImage = My.Resources.green4
     End Sub
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged

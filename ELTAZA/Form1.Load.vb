@@ -32,11 +32,11 @@ next
 For Each cproc As Process In Process.GetProcessesByName("conv")
 cproc.Kill()
 next
-    MPGToolStripMenuItem.BackgroundImage = My.Resources.white
+    _3GPToolStripMenuItem.BackgroundImage = My.Resources.white
     WAVToolStripMenuItem.BackgroundImage = My.Resources.white
     MP3ToolStripMenuItem.BackgroundImage = My.Resources.white
     WMAToolStripMenuItem.BackgroundImage = My.Resources.white
-    MPGToolStripMenuItem1.BackgroundImage = My.Resources.white
+    MPGToolStripMenuItem.BackgroundImage = My.Resources.white
     FLVToolStripMenuItem.BackgroundImage = My.Resources.white
     MP4ToolStripMenuItem.BackgroundImage = My.Resources.white
     MOVToolStripMenuItem.BackgroundImage = My.Resources.white
@@ -71,10 +71,10 @@ If ssf = "FLV" Then ToolStripDropDownButton1.Text = "FLV"
 If ssf = "FLV" Then FLVToolStripMenuItem.BackgroundImage = My.Resources.green4
 If ssf = "FLV" Then ToolStripDropDownButton1.Image = FLVToolStripMenuItem.Image
 
-If ssf = "3GP" Then MPGToolStripMenuItem.Checked = True
+If ssf = "3GP" Then _3GPToolStripMenuItem.Checked = True
 If ssf = "3GP" Then ToolStripDropDownButton1.Text = "3GP"
-If ssf = "3GP" Then MPGToolStripMenuItem.BackgroundImage = My.Resources.green4
-If ssf = "3GP" Then ToolStripDropDownButton1.Image = MPGToolStripMenuItem.Image
+If ssf = "3GP" Then _3GPToolStripMenuItem.BackgroundImage = My.Resources.green4
+If ssf = "3GP" Then ToolStripDropDownButton1.Image = _3GPToolStripMenuItem.Image
 
 If ssf = "WMV" Then WMVToolStripMenuItem.Checked = True
 If ssf = "WMV" Then ToolStripDropDownButton1.Text = "WMV"
@@ -92,10 +92,10 @@ If ssf = "MOV" Then MOVToolStripMenuItem.BackgroundImage = My.Resources.green4
 If ssf = "MOV" Then ToolStripDropDownButton1.Image = MOVToolStripMenuItem.Image
 
 
-If ssf = "MPG" Then MPGToolStripMenuItem1.Checked = True
+If ssf = "MPG" Then MPGToolStripMenuItem.Checked = True
 If ssf = "MPG" Then ToolStripDropDownButton1.Text = "MPG"
-If ssf = "MPG" Then MPGToolStripMenuItem1.BackgroundImage = My.Resources.green4
-If ssf = "MPG" Then ToolStripDropDownButton1.Image = MPGToolStripMenuItem1.Image
+If ssf = "MPG" Then MPGToolStripMenuItem.BackgroundImage = My.Resources.green4
+If ssf = "MPG" Then ToolStripDropDownButton1.Image = MPGToolStripMenuItem.Image
 
 
 If ssf = "" Then MP3ToolStripMenuItem.Checked = True

@@ -555,17 +555,17 @@ skipEntry:
         Me.ToolStripDropDownButton1.Image = Me.WAVToolStripMenuItem.Image
         Me.WAVToolStripMenuItem.Checked = True
         Me.MP3ToolStripMenuItem.Checked = False
-        Me.MPGToolStripMenuItem.Checked = False
+        Me._3GPToolStripMenuItem.Checked = False
         Me.FLVToolStripMenuItem.Checked = False
         Me.MP4ToolStripMenuItem.Checked = False
         Me.SWFToolStripMenuItem.Checked = False
 
-        Me.MPGToolStripMenuItem1.BackgroundImage = My.Resources.white
+        Me.MPGToolStripMenuItem.BackgroundImage = My.Resources.white
         Me.WAVToolStripMenuItem.BackgroundImage = My.Resources.green4
         Me.MP3ToolStripMenuItem.BackgroundImage = My.Resources.white
         Me.WMAToolStripMenuItem.BackgroundImage = My.Resources.white
         Me.MOVToolStripMenuItem.BackgroundImage = My.Resources.white
-        Me.MPGToolStripMenuItem.BackgroundImage = My.Resources.white
+        Me._3GPToolStripMenuItem.BackgroundImage = My.Resources.white
         Me.FLVToolStripMenuItem.BackgroundImage = My.Resources.white
         Me.MP4ToolStripMenuItem.BackgroundImage = My.Resources.white
         Me.SWFToolStripMenuItem.BackgroundImage = My.Resources.white
@@ -583,10 +583,10 @@ skipEntry:
         Me.FLVToolStripMenuItem.Checked = False
         Me.MP3ToolStripMenuItem.Checked = True
         Me.MP4ToolStripMenuItem.Checked = False
-        Me.MPGToolStripMenuItem.Checked = False
+        Me._3GPToolStripMenuItem.Checked = False
         Me.SWFToolStripMenuItem.Checked = False
 
-        Me.MPGToolStripMenuItem1.BackgroundImage = My.Resources.white
+        Me.MPGToolStripMenuItem.BackgroundImage = My.Resources.white
 
         SaveSetting("Handy Downloader", "Handy Downloader", "Format", "MP3")
 
@@ -597,7 +597,7 @@ skipEntry:
 
         Me.WMAToolStripMenuItem.BackgroundImage = My.Resources.white
 
-        Me.MPGToolStripMenuItem.BackgroundImage = My.Resources.white
+        Me._3GPToolStripMenuItem.BackgroundImage = My.Resources.white
 
         Me.FLVToolStripMenuItem.BackgroundImage = My.Resources.white
 

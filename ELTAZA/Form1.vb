@@ -39,7 +39,7 @@ Partial Public Class Form1
     Friend WithEvents MP4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SWFToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FLVToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MPGToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _3GPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripProgressBar1 As System.Windows.Forms.ToolStripProgressBar
     Friend WithEvents Timer2 As System.Windows.Forms.Timer
     Friend WithEvents Label2 As System.Windows.Forms.Label
@@ -48,7 +48,7 @@ Partial Public Class Form1
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents WMAToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MOVToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MPGToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MPGToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents STARTINDEX As System.Windows.Forms.Label
     Friend WithEvents ARANAN As System.Windows.Forms.Label
     Friend WithEvents ListView1 As ffListView
