@@ -42,67 +42,67 @@ next
     MOVToolStripMenuItem.BackgroundImage = My.Resources.white
     SWFToolStripMenuItem.BackgroundImage = My.Resources.white
     WMVToolStripMenuItem.BackgroundImage = My.Resources.white
-Dim ssf As String
-ssf = GetSetting("Handy Downloader", "Handy Downloader", "Format", "")
-If ssf = "MP3" Then MP3ToolStripMenuItem.Checked = True
-If ssf = "MP3" Then ToolStripDropDownButton1.Text = "MP3"
-If ssf = "MP3" Then MP3ToolStripMenuItem.BackgroundImage = My.Resources.green4
-If ssf = "MP3" Then ToolStripDropDownButton1.Image = MP3ToolStripMenuItem.Image
+Dim savedFormat As String
+savedFormat = GetSetting("Handy Downloader", "Handy Downloader", "Format", "")
+If savedFormat = "MP3" Then MP3ToolStripMenuItem.Checked = True
+If savedFormat = "MP3" Then ToolStripDropDownButton1.Text = "MP3"
+If savedFormat = "MP3" Then MP3ToolStripMenuItem.BackgroundImage = My.Resources.green4
+If savedFormat = "MP3" Then ToolStripDropDownButton1.Image = MP3ToolStripMenuItem.Image
 
 
-If ssf = "MP4" Then MP4ToolStripMenuItem.Checked = True
-If ssf = "MP4" Then ToolStripDropDownButton1.Text = "MP4"
-If ssf = "MP4" Then MP4ToolStripMenuItem.BackgroundImage = My.Resources.green4
-If ssf = "MP4" Then ToolStripDropDownButton1.Image = MP4ToolStripMenuItem.Image
+If savedFormat = "MP4" Then MP4ToolStripMenuItem.Checked = True
+If savedFormat = "MP4" Then ToolStripDropDownButton1.Text = "MP4"
+If savedFormat = "MP4" Then MP4ToolStripMenuItem.BackgroundImage = My.Resources.green4
+If savedFormat = "MP4" Then ToolStripDropDownButton1.Image = MP4ToolStripMenuItem.Image
 
-If ssf = "WAV" Then WAVToolStripMenuItem.Checked = True
-If ssf = "WAV" Then ToolStripDropDownButton1.Text = "WAV"
-If ssf = "WAV" Then WAVToolStripMenuItem.BackgroundImage = My.Resources.green4
-If ssf = "WAV" Then ToolStripDropDownButton1.Image = WAVToolStripMenuItem.Image
+If savedFormat = "WAV" Then WAVToolStripMenuItem.Checked = True
+If savedFormat = "WAV" Then ToolStripDropDownButton1.Text = "WAV"
+If savedFormat = "WAV" Then WAVToolStripMenuItem.BackgroundImage = My.Resources.green4
+If savedFormat = "WAV" Then ToolStripDropDownButton1.Image = WAVToolStripMenuItem.Image
 
-If ssf = "SWF" Then SWFToolStripMenuItem.Checked = True
-If ssf = "SWF" Then ToolStripDropDownButton1.Text = "SWF"
-If ssf = "SWF" Then SWFToolStripMenuItem.BackgroundImage = My.Resources.green4
-If ssf = "SWF" Then ToolStripDropDownButton1.Image = SWFToolStripMenuItem.Image
-
-
-If ssf = "FLV" Then FLVToolStripMenuItem.Checked = True
-If ssf = "FLV" Then ToolStripDropDownButton1.Text = "FLV"
-If ssf = "FLV" Then FLVToolStripMenuItem.BackgroundImage = My.Resources.green4
-If ssf = "FLV" Then ToolStripDropDownButton1.Image = FLVToolStripMenuItem.Image
-
-If ssf = "3GP" Then _3GPToolStripMenuItem.Checked = True
-If ssf = "3GP" Then ToolStripDropDownButton1.Text = "3GP"
-If ssf = "3GP" Then _3GPToolStripMenuItem.BackgroundImage = My.Resources.green4
-If ssf = "3GP" Then ToolStripDropDownButton1.Image = _3GPToolStripMenuItem.Image
-
-If ssf = "WMV" Then WMVToolStripMenuItem.Checked = True
-If ssf = "WMV" Then ToolStripDropDownButton1.Text = "WMV"
-If ssf = "WMV" Then WMVToolStripMenuItem.BackgroundImage = My.Resources.green4
-If ssf = "WMV" Then ToolStripDropDownButton1.Image = WMVToolStripMenuItem.Image
-
-If ssf = "WMA" Then WMAToolStripMenuItem.Checked = True
-If ssf = "WMA" Then ToolStripDropDownButton1.Text = "WMA"
-If ssf = "WMA" Then WMAToolStripMenuItem.BackgroundImage = My.Resources.green4
-If ssf = "WMA" Then ToolStripDropDownButton1.Image = WMAToolStripMenuItem.Image
-
-If ssf = "MOV" Then MOVToolStripMenuItem.Checked = True
-If ssf = "MOV" Then ToolStripDropDownButton1.Text = "MOV"
-If ssf = "MOV" Then MOVToolStripMenuItem.BackgroundImage = My.Resources.green4
-If ssf = "MOV" Then ToolStripDropDownButton1.Image = MOVToolStripMenuItem.Image
+If savedFormat = "SWF" Then SWFToolStripMenuItem.Checked = True
+If savedFormat = "SWF" Then ToolStripDropDownButton1.Text = "SWF"
+If savedFormat = "SWF" Then SWFToolStripMenuItem.BackgroundImage = My.Resources.green4
+If savedFormat = "SWF" Then ToolStripDropDownButton1.Image = SWFToolStripMenuItem.Image
 
 
-If ssf = "MPG" Then MPGToolStripMenuItem.Checked = True
-If ssf = "MPG" Then ToolStripDropDownButton1.Text = "MPG"
-If ssf = "MPG" Then MPGToolStripMenuItem.BackgroundImage = My.Resources.green4
-If ssf = "MPG" Then ToolStripDropDownButton1.Image = MPGToolStripMenuItem.Image
+If savedFormat = "FLV" Then FLVToolStripMenuItem.Checked = True
+If savedFormat = "FLV" Then ToolStripDropDownButton1.Text = "FLV"
+If savedFormat = "FLV" Then FLVToolStripMenuItem.BackgroundImage = My.Resources.green4
+If savedFormat = "FLV" Then ToolStripDropDownButton1.Image = FLVToolStripMenuItem.Image
+
+If savedFormat = "3GP" Then _3GPToolStripMenuItem.Checked = True
+If savedFormat = "3GP" Then ToolStripDropDownButton1.Text = "3GP"
+If savedFormat = "3GP" Then _3GPToolStripMenuItem.BackgroundImage = My.Resources.green4
+If savedFormat = "3GP" Then ToolStripDropDownButton1.Image = _3GPToolStripMenuItem.Image
+
+If savedFormat = "WMV" Then WMVToolStripMenuItem.Checked = True
+If savedFormat = "WMV" Then ToolStripDropDownButton1.Text = "WMV"
+If savedFormat = "WMV" Then WMVToolStripMenuItem.BackgroundImage = My.Resources.green4
+If savedFormat = "WMV" Then ToolStripDropDownButton1.Image = WMVToolStripMenuItem.Image
+
+If savedFormat = "WMA" Then WMAToolStripMenuItem.Checked = True
+If savedFormat = "WMA" Then ToolStripDropDownButton1.Text = "WMA"
+If savedFormat = "WMA" Then WMAToolStripMenuItem.BackgroundImage = My.Resources.green4
+If savedFormat = "WMA" Then ToolStripDropDownButton1.Image = WMAToolStripMenuItem.Image
+
+If savedFormat = "MOV" Then MOVToolStripMenuItem.Checked = True
+If savedFormat = "MOV" Then ToolStripDropDownButton1.Text = "MOV"
+If savedFormat = "MOV" Then MOVToolStripMenuItem.BackgroundImage = My.Resources.green4
+If savedFormat = "MOV" Then ToolStripDropDownButton1.Image = MOVToolStripMenuItem.Image
 
 
-If ssf = "" Then MP3ToolStripMenuItem.Checked = True
-If ssf = "" Then SaveSetting("Handy Downloader", "Handy Downloader", "Format", "MP3")
-If ssf = "" Then ToolStripDropDownButton1.Text = "MP3"
-If ssf = "" Then MP3ToolStripMenuItem.BackgroundImage = My.Resources.green4
-If ssf = "" Then ToolStripDropDownButton1.Image = MP3ToolStripMenuItem.Image
+If savedFormat = "MPG" Then MPGToolStripMenuItem.Checked = True
+If savedFormat = "MPG" Then ToolStripDropDownButton1.Text = "MPG"
+If savedFormat = "MPG" Then MPGToolStripMenuItem.BackgroundImage = My.Resources.green4
+If savedFormat = "MPG" Then ToolStripDropDownButton1.Image = MPGToolStripMenuItem.Image
+
+
+If savedFormat = "" Then MP3ToolStripMenuItem.Checked = True
+If savedFormat = "" Then SaveSetting("Handy Downloader", "Handy Downloader", "Format", "MP3")
+If savedFormat = "" Then ToolStripDropDownButton1.Text = "MP3"
+If savedFormat = "" Then MP3ToolStripMenuItem.BackgroundImage = My.Resources.green4
+If savedFormat = "" Then ToolStripDropDownButton1.Image = MP3ToolStripMenuItem.Image
         DisplayDnsConfiguration()
 On Error Resume Next
 My.Computer.FileSystem.DeleteDirectory(Environ("tmp") & "\" & "handydownloader10", FileIO.DeleteDirectoryOption.DeleteAllContents)
