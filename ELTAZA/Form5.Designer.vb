@@ -40,8 +40,8 @@ Partial Class Form5
         Me.ToolStripDropDownButton1 = New System.Windows.Forms.ToolStripDropDownButton()
         Me.HD4096pToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HD1080pToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.HD720pToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.StandardToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripStatusLabel4 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.ToolStripStatusLabel3 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.StatusStrip3 = New System.Windows.Forms.StatusStrip()
@@ -175,7 +175,7 @@ Partial Class Form5
         'ToolStripDropDownButton1
         '
         Me.ToolStripDropDownButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HD4096pToolStripMenuItem, Me.HD1080pToolStripMenuItem, Me.ToolStripMenuItem1, Me.ToolStripMenuItem2})
+        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HD4096pToolStripMenuItem, Me.HD1080pToolStripMenuItem, Me.HD720pToolStripMenuItem, Me.StandardToolStripMenuItem})
         Me.ToolStripDropDownButton1.Enabled = False
         Me.ToolStripDropDownButton1.Image = CType(resources.GetObject("ToolStripDropDownButton1.Image"), System.Drawing.Image)
         Me.ToolStripDropDownButton1.ImageTransparentColor = System.Drawing.Color.Magenta
@@ -201,24 +201,24 @@ Partial Class Form5
         Me.HD1080pToolStripMenuItem.Text = "HD (1080p)"
         Me.HD1080pToolStripMenuItem.Visible = False
         '
-        'ToolStripMenuItem1
+        'HD720pToolStripMenuItem
         '
-        Me.ToolStripMenuItem1.BackColor = System.Drawing.SystemColors.Control
-        Me.ToolStripMenuItem1.Enabled = False
-        Me.ToolStripMenuItem1.Image = My.Resources.Resources.white
-        Me.ToolStripMenuItem1.ImageTransparentColor = System.Drawing.Color.White
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(133, 22)
-        Me.ToolStripMenuItem1.Text = "HD (720p)"
-        Me.ToolStripMenuItem1.Visible = False
+        Me.HD720pToolStripMenuItem.BackColor = System.Drawing.SystemColors.Control
+        Me.HD720pToolStripMenuItem.Enabled = False
+        Me.HD720pToolStripMenuItem.Image = My.Resources.Resources.white
+        Me.HD720pToolStripMenuItem.ImageTransparentColor = System.Drawing.Color.White
+        Me.HD720pToolStripMenuItem.Name = "HD720pToolStripMenuItem"
+        Me.HD720pToolStripMenuItem.Size = New System.Drawing.Size(133, 22)
+        Me.HD720pToolStripMenuItem.Text = "HD (720p)"
+        Me.HD720pToolStripMenuItem.Visible = False
         '
-        'ToolStripMenuItem2
+        'StandardToolStripMenuItem
         '
-        Me.ToolStripMenuItem2.Checked = True
-        Me.ToolStripMenuItem2.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(133, 22)
-        Me.ToolStripMenuItem2.Text = "Standard"
+        Me.StandardToolStripMenuItem.Checked = True
+        Me.StandardToolStripMenuItem.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.StandardToolStripMenuItem.Name = "StandardToolStripMenuItem"
+        Me.StandardToolStripMenuItem.Size = New System.Drawing.Size(133, 22)
+        Me.StandardToolStripMenuItem.Text = "Standard"
         '
         'ToolStripStatusLabel4
         '
@@ -331,8 +331,8 @@ Partial Class Form5
     Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents ToolStripStatusLabel5 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
-    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HD720pToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StandardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents StatusStrip3 As System.Windows.Forms.StatusStrip
     Friend WithEvents HD4096pToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

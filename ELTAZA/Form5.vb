@@ -52,23 +52,23 @@ Public Class Form5
         Next i
         ' "00" means not found. A real index becomes "0", "1" and so on, never "00". If an itag
         ' repeats, the last index wins.
-        Dim n As String
+        Dim n720p As String
         Dim n1080p As String
         Dim n4096p As String
         Dim nMp4 As String
         nMp4 = "00"
-        n = "00"
+        n720p = "00"
         n1080p = "00"
         n4096p = "00"
         For i = 0 To ListBox2.Items.Count - 1
             If (ListBox2.Items(i) = "18") Then nMp4 = i
-            If (ListBox2.Items(i) = "22") Then n = i
+            If (ListBox2.Items(i) = "22") Then n720p = i
             If (ListBox2.Items(i) = "37") Then n1080p = i
             If (ListBox2.Items(i) = "38") Then n4096p = i
         Next
-        If (n <> "00") Then
-            ToolStripMenuItem1.Visible = True
-            ToolStripMenuItem1.Enabled = True
+        If (n720p <> "00") Then
+            HD720pToolStripMenuItem.Visible = True
+            HD720pToolStripMenuItem.Enabled = True
         End If
         If (n1080p <> "00") Then
             HD1080pToolStripMenuItem.Visible = True
@@ -81,7 +81,7 @@ Public Class Form5
         End If
         ' A missing quality's "00" converts to index 0, so its label holds the first entry. Its
         ' menu item stays hidden, so that label is never played.
-        Label1.Text = ListBox1.Items(n)
+        Label1.Text = ListBox1.Items(n720p)
         Label2.Text = ListBox1.Items(n1080p)
         Label3.Text = ListBox1.Items(n4096p)
         Label4.Text = ListBox1.Items(nMp4)
@@ -91,7 +91,7 @@ Public Class Form5
 
         ' "000000" only when all three HD indexes are "00". Found index 0 gives e.g. "0" + "00" +
         ' "00" = "00000".
-        If (n + n1080p + n4096p = "000000") Then
+        If (n720p + n1080p + n4096p = "000000") Then
             ToolStripDropDownButton1.Enabled = False
             ToolStripDropDownButton1.Visible = False
             ToolStripStatusLabel4.Visible = True
@@ -158,12 +158,12 @@ Public Class Form5
     ''' Label1 to Label4 hold the 720p, 1080p, 4096p and standard URLs. Each menu handler checks
     ''' only its own item.
     ''' </summary>
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub HD720pToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HD720pToolStripMenuItem.Click
         ToolStripDropDownButton1.Text = "HD (720p)"
         HD4096pToolStripMenuItem.Checked = False
         HD1080pToolStripMenuItem.Checked = False
-        ToolStripMenuItem1.Checked = True
-        ToolStripMenuItem2.Checked = False
+        HD720pToolStripMenuItem.Checked = True
+        StandardToolStripMenuItem.Checked = False
         AxWindowsMediaPlayer1.URL = Label1.Text
 
     End Sub
@@ -172,8 +172,8 @@ Public Class Form5
         ToolStripDropDownButton1.Text = "HD (1080p)"
         HD4096pToolStripMenuItem.Checked = False
         HD1080pToolStripMenuItem.Checked = True
-        ToolStripMenuItem1.Checked = False
-        ToolStripMenuItem2.Checked = False
+        HD720pToolStripMenuItem.Checked = False
+        StandardToolStripMenuItem.Checked = False
         AxWindowsMediaPlayer1.URL = Label2.Text
 
     End Sub
@@ -182,17 +182,17 @@ Public Class Form5
         ToolStripDropDownButton1.Text = "HD (4096p)"
         HD4096pToolStripMenuItem.Checked = True
         HD1080pToolStripMenuItem.Checked = False
-        ToolStripMenuItem1.Checked = False
-        ToolStripMenuItem2.Checked = False
+        HD720pToolStripMenuItem.Checked = False
+        StandardToolStripMenuItem.Checked = False
         AxWindowsMediaPlayer1.URL = Label3.Text
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
+    Private Sub StandardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StandardToolStripMenuItem.Click
         ToolStripDropDownButton1.Text = "Standard"
         HD4096pToolStripMenuItem.Checked = False
         HD1080pToolStripMenuItem.Checked = False
-        ToolStripMenuItem1.Checked = False
-        ToolStripMenuItem2.Checked = True
+        HD720pToolStripMenuItem.Checked = False
+        StandardToolStripMenuItem.Checked = True
         AxWindowsMediaPlayer1.URL = Label4.Text
 
     End Sub
