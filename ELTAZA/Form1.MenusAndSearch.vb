@@ -212,7 +212,7 @@ Partial Public Class Form1
 
         Dim errorText As String = ""
 
-        errorText = e.Error.Message.ToString
+        errorText = e.Error.Message
 
         If Not errorText = "" Then
             ToolStripStatusLabel1.Text = "An error occured. Please check your internet connection and try again."
@@ -230,7 +230,7 @@ Partial Public Class Form1
 
         End If
 
-        TextBox2.Text = e.Result.ToString
+        TextBox2.Text = e.Result
 
         ToolStripProgressBar1.Value = 50
 
@@ -386,7 +386,7 @@ skipEntry:
 
         Dim errorText As String = ""
 
-        errorText = e.Error.Message.ToString
+        errorText = e.Error.Message
 
         If Not errorText = "" Then
             Timer2.Enabled = False
